@@ -94,6 +94,7 @@ Public Class PDICFiles
                 ' The template ID travels in the help string, which OnExecuteMenuItem passes to
                 ' the converter.
                 ConvertFolder.SubMenu.InsertItem(node.Attributes(My.Resources.Language.NameNode).Value, "ConvertFile", node.Attributes("ID").Value, icount)
+                icount += 1
             Next
         Catch ex As Exception
             Dim tConvertTemplate As ShellMenuItem = ConvertFolder.SubMenu.InsertItem(My.Resources.Language.NoProfileFound, 0)

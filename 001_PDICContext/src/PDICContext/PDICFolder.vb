@@ -44,6 +44,7 @@ Public Class PDICFolder
                 ' Template items share the verb "ConvertFolder", and the help string carries the
                 ' template ID.
                 ConvertFolder.SubMenu.InsertItem(node.Attributes(My.Resources.Language.NameNode).Value, "ConvertFolder", node.Attributes("ID").Value, icount)
+                icount += 1
             Next
         Catch ex As Exception
             Dim tConvertTemplate As ShellMenuItem = ConvertFolder.SubMenu.InsertItem(My.Resources.Language.NoProfileFound, 0)
