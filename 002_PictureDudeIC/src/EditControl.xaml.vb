@@ -44,13 +44,13 @@ Partial Public Class EditControl
     Private Sub b_Brightness_Click(ByVal sender As Object, ByVal e As System.Windows.RoutedEventArgs) Handles b_Brightness.Click
         ' The dialog previews the first selected image, so at least one image must be selected
         ' before the dialog opens.
-        If Settings.xImages.Count = 0 Then
+        If Settings.TreeView_Files.Count = 0 Then
             MessageBox.Show(My.Resources.Globals.NoFilesSelected, "", MessageBoxButton.OK, MessageBoxImage.Warning)
             Exit Sub
         End If
         ' The busy state is cleared only by the dialog's Unloaded handler, which raises SetReady.
         RaiseEvent SetBussy()
-        Dim BW As New BrightnessWindow(Settings.xImages(0).WorkFilePath)
+        Dim BW As New BrightnessWindow(Settings.TreeView_Files(0).FilePath)
         AddHandler BW.SetBCSG, AddressOf SetBCSG
         AddHandler BW.Unloaded, AddressOf Me.DoSetReady
         BW.ShowDialog()
@@ -105,12 +105,12 @@ Partial Public Class EditControl
     End Sub
 
     Private Sub b_Effects_Click(ByVal sender As Object, ByVal e As System.Windows.RoutedEventArgs) Handles b_Effects.Click
-        If Settings.xImages.Count = 0 Then
+        If Settings.TreeView_Files.Count = 0 Then
             MessageBox.Show(My.Resources.Globals.NoFilesSelected, "", MessageBoxButton.OK, MessageBoxImage.Warning)
             Exit Sub
         End If
         RaiseEvent SetBussy()
-        Dim F As New EffectsWindow(Settings.xImages(0).WorkFilePath)
+        Dim F As New EffectsWindow(Settings.TreeView_Files(0).FilePath)
         AddHandler F.SetFxList, AddressOf SetEffects
         AddHandler F.Unloaded, AddressOf Me.DoSetReady
         F.ShowDialog()
@@ -132,12 +132,12 @@ Partial Public Class EditControl
 
 
     Private Sub b_Watermark_Click(ByVal sender As Object, ByVal e As System.Windows.RoutedEventArgs) Handles b_Watermark.Click
-        If Settings.xImages.Count = 0 Then
+        If Settings.TreeView_Files.Count = 0 Then
             MessageBox.Show(My.Resources.Globals.NoFilesSelected, "", MessageBoxButton.OK, MessageBoxImage.Warning)
             Exit Sub
         End If
         RaiseEvent SetBussy()
-        Dim F As New WatermarkWindow(Settings.xImages(0).WorkFilePath, False)
+        Dim F As New WatermarkWindow(Settings.TreeView_Files(0).FilePath, False)
         AddHandler F.SetWatermark, AddressOf SetWatermark
         AddHandler F.Unloaded, AddressOf Me.DoSetReady
         F.ShowDialog()

@@ -10,6 +10,7 @@ Partial Public Class EffectsControl
     ''' </summary>
     Protected _fxType As fxTypes
     Public IsActive As Boolean
+    Private ReadOnly _settings As New Settings
 
     ''' <summary>
     ''' KeepOpen is True only for a change of selection while the panel is open. Opening, closing

@@ -56,7 +56,7 @@ Partial Public Class FilesControl
                         ' the sender to FilesItemControl.
                         AddHandler uc.RemoveMe, AddressOf RemoveItem
 
-                        Settings.ListOfFiles.Add(uc)
+                        Settings.TreeView_Files.Add(uc)
                         cnt += 1
                     Catch ex As Exception
                     End Try
@@ -84,7 +84,7 @@ Partial Public Class FilesControl
                 Dim uc As New FilesItemControl
                 uc.FilePath = oneFile
                 AddHandler uc.RemoveMe, AddressOf RemoveItem
-                Settings.ListOfFiles.Add(uc)
+                Settings.TreeView_Files.Add(uc)
             Catch ex As Exception
 
             End Try
@@ -105,7 +105,7 @@ Partial Public Class FilesControl
                 Dim uc As New FilesItemControl
                 uc.FilePath = oneFile.FullName
                 AddHandler uc.RemoveMe, AddressOf RemoveItem
-                Settings.ListOfFiles.Add(uc)
+                Settings.TreeView_Files.Add(uc)
             Catch ex As Exception
 
             End Try
@@ -126,8 +126,8 @@ Partial Public Class FilesControl
 
     Sub RemoveItem(ByVal sender As Object)
         ' Remove All is collapsed once the last item is gone, as b_RemoveAll_Click does.
-        Settings.ListOfFiles.Remove(CType(sender, FilesItemControl))
-        If Settings.ListOfFiles.Count = 0 Then
+        Settings.TreeView_Files.Remove(CType(sender, FilesItemControl))
+        If Settings.TreeView_Files.Count = 0 Then
             b_RemoveAll.Visibility = Windows.Visibility.Collapsed
         End If
 
@@ -162,7 +162,7 @@ Partial Public Class FilesControl
                             Dim uc As New FilesItemControl
                             uc.FilePath = oneFile.FullName
                             AddHandler uc.RemoveMe, AddressOf RemoveItem
-                            Settings.ListOfFiles.Add(uc)
+                            Settings.TreeView_Files.Add(uc)
                         Catch ex As Exception
                         End Try
 
@@ -182,7 +182,7 @@ Partial Public Class FilesControl
 #Region "Handler for Remove All"
 
     Private Sub b_RemoveAll_Click(sender As Object, e As RoutedEventArgs) Handles b_RemoveAll.Click
-        Settings.ListOfFiles.Clear()
+        Settings.TreeView_Files.Clear()
         b_RemoveAll.Visibility = Windows.Visibility.Collapsed
     End Sub
 

@@ -9,7 +9,7 @@ Imports System.Windows.Media
 Public Class PropFileformatControl
     ''' <summary>
     ''' These numbers are stored in each colour mode item's Tag and then written to
-    ''' Settings.TargetColormode as an Integer. Reordering or inserting members changes what the
+    ''' Settings.myColormode as an Integer. Reordering or inserting members changes what the
     ''' stored numbers mean. For example, GrayScale is 2 and CMYK is 10.
     ''' </summary>
     Public Enum Colormodes
@@ -192,7 +192,7 @@ Public Class PropFileformatControl
 
             ' Each case offers only the colour modes allowed for that format. Each sets
             ' SelectedIndex, which raises SelectionChanged and writes the default mode to
-            ' Settings.TargetColormode.
+            ' Settings.myColormode.
             Case Fileformats.BMP
 
                 'Colormode hinzufügen
@@ -506,7 +506,7 @@ Public Class PropFileformatControl
         Slider_Quality.Value = 70
         l_QualityValue.Content = "70"
 
-        Settings.Quality = 70
+        Settings.CompressJPEG = 70
 
     End Sub
 
@@ -514,7 +514,7 @@ Public Class PropFileformatControl
     Private Sub cb_Fileformat_SelectionChanged(sender As Object, e As System.Windows.Controls.SelectionChangedEventArgs) Handles cb_Fileformat.SelectionChanged
 
         ' Stores the list index, which is also the Fileformats value. For example, 5 means JPG.
-        Settings.Sel_Fileformat = cb_Fileformat.SelectedIndex
+        Settings.FileformatMode = cb_Fileformat.SelectedIndex
 
         'Aktuelles Dateiformat steuern
         FiletypeVar = cb_Fileformat.SelectedIndex
@@ -605,7 +605,7 @@ Public Class PropFileformatControl
                 Slider_Quality.Visibility = System.Windows.Visibility.Collapsed
 
             ' JPG is the only format that shows the quality slider. The other formats hide it but
-            ' leave Settings.Quality at its last value.
+            ' leave Settings.CompressJPEG at its last value.
             Case Fileformats.JPG
 
                 ' TIFF-Kompression deaktivieren 
@@ -758,14 +758,14 @@ Public Class PropFileformatControl
     Private Sub cb_Colormode_SelectionChanged(sender As Object, e As System.Windows.Controls.SelectionChangedEventArgs) Handles cb_Colormode.SelectionChanged
 
         ' Items.Clear in FillCombobox2 raises this event with no selected item. The Nothing check
-        ' below keeps that from overwriting Settings.TargetColormode.
+        ' below keeps that from overwriting Settings.myColormode.
         Dim item As ComboBoxItem
         item = cb_Colormode.SelectedItem
 
         If Not item Is Nothing Then
             ' Tag holds the Colormodes number from pdColormodes.TagID. For example, GrayScale is
             ' stored as 2.
-            Settings.TargetColormode = CInt(item.Tag)
+            Settings.myColormode = CInt(item.Tag)
         End If
 
 
@@ -774,7 +774,7 @@ Public Class PropFileformatControl
     'Qualität geändert
     Private Sub Slider_Quality_ValueChanged(sender As Object, e As System.Windows.RoutedPropertyChangedEventArgs(Of Double)) Handles Slider_Quality.ValueChanged
 
-        ' Any exception in the block is discarded. If the label line throws, Settings.Quality
+        ' Any exception in the block is discarded. If the label line throws, Settings.CompressJPEG
         ' keeps its previous value because the line after it is skipped.
         Try
 
@@ -783,7 +783,7 @@ Public Class PropFileformatControl
             l_QualityValue.Content = Slider_Quality.Value.ToString
             ' CInt rounds halves to the nearest even number. For example, 70.5 becomes 70 and 71.5
             ' becomes 72.
-            Settings.Quality = CInt(Slider_Quality.Value)
+            Settings.CompressJPEG = CInt(Slider_Quality.Value)
 
         Catch ex As Exception
 

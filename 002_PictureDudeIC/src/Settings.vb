@@ -218,6 +218,9 @@ Public Class Settings
 
     Friend Shared CommandLinePath As String
 
+    ' target folder of the converted files
+    Friend Shared TargetDir As String = ""
+
     Private Shared _rest_args As String()
 
     Friend Shared Property rest_args As String()

@@ -57,7 +57,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Looks up a localized string similar to Die Datei {0} hat bereits dieses Format..
+        '''  Looks up a localized string similar to _konvertiert, the suffix appended to a source folder to name the default target folder.
         '''</summary>
         Friend Shared ReadOnly Property Appendix_Converted() As String
             Get
@@ -134,6 +134,15 @@ Namespace My.Resources
         Friend Shared ReadOnly Property ButtonExposure() As String
             Get
                 Return ResourceManager.GetString("ButtonExposure", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to Exif-Daten.
+        '''</summary>
+        Friend Shared ReadOnly Property ButtonExifGeneral() As String
+            Get
+                Return ResourceManager.GetString("ButtonExifGeneral", resourceCulture)
             End Get
         End Property
 
@@ -615,7 +624,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Looks up a localized string similar to Pixel.
+        '''  Looks up a localized string similar to Punkt.
         '''</summary>
         Friend Shared ReadOnly Property Point() As String
             Get
@@ -705,7 +714,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Looks up a localized string similar to Unterstützte Dateiformate.
+        '''  Looks up a localized string similar to Unterstützte Dateiformate|*.bmp;*.jpg;…, an open-file dialog filter.
         '''</summary>
         Friend Shared ReadOnly Property SupportedFileFormats() As String
             Get
