@@ -31,7 +31,7 @@ Public MustInherit Class ContextMenuExtension
     End Function
 
     ''' <summary>Registry key of the handler: ClassesRoot\{extension}\shellex\ContextMenuHandlers\{class name}.</summary>
-    Public Shared Function HandlerKeyPath(ByVal t As Type) As String
+    Private Shared Function HandlerKeyPath(ByVal t As Type) As String
         Dim target = DirectCast(Attribute.GetCustomAttribute(t, GetType(TargetExtensionAttribute)), TargetExtensionAttribute)
         Return target.Extension & "\shellex\ContextMenuHandlers\" & t.Name
     End Function
@@ -52,13 +52,11 @@ Public Class TargetExtensionAttribute
     Inherits Attribute
 
     Public ReadOnly Property Extension As String
-    Public ReadOnly Property Flag As Boolean
 
     ''' <param name="extension">"*" for every file, "Folder" for folders, or a file extension.</param>
-    ''' <param name="flag">Passed by the handlers; the stand-in keeps it and does not use it.</param>
+    ''' <param name="flag">Passed by the handlers; the stand-in does not use it.</param>
     Public Sub New(ByVal extension As String, ByVal flag As Boolean)
         Me.Extension = extension
-        Me.Flag = flag
     End Sub
 End Class
 
