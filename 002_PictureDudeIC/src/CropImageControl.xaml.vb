@@ -12,11 +12,12 @@ Public Partial Class CropImageControl
         Dim NewTop As Double = CropGrid.Margin.Top + e.VerticalChange
         Dim NewLeft As Double = CropGrid.Margin.Left + e.HorizontalChange
         Try
-            ' Margin is set before the size. Setting a negative Width or Height throws, and the
-            ' catch swallows it, so the new position stays while the size does not.
-            CropGrid.Margin = New Thickness(NewLeft, NewTop, 0, 0)
+            ' Each size is set before its side of the margin. Setting a negative Width or Height
+            ' throws, and the catch swallows it, so that side keeps both its position and its size.
             CropGrid.Width -= e.HorizontalChange
+            CropGrid.Margin = New Thickness(NewLeft, CropGrid.Margin.Top, 0, 0)
             CropGrid.Height -= e.VerticalChange
+            CropGrid.Margin = New Thickness(NewLeft, NewTop, 0, 0)
         Catch ex As Exception
         End Try
     End Sub
@@ -25,11 +26,11 @@ Public Partial Class CropImageControl
         Dim NewTop As Double
         Try
             NewTop = CropGrid.Margin.Top + e.VerticalChange
-            CropGrid.Margin = New Thickness(CropGrid.Margin.Left, NewTop, 0, 0)
             CropGrid.Width += e.HorizontalChange
             CropGrid.Height -= e.VerticalChange
+            CropGrid.Margin = New Thickness(CropGrid.Margin.Left, NewTop, 0, 0)
         Catch ex As Exception
-            Thumb_Mover.ReleaseMouseCapture()
+            Thumb_TR.ReleaseMouseCapture()
             ' If shrinking failed, a height below 1 is reset to 10, the size of a corner thumb.
             If CropGrid.Height < 1 Then
                 CropGrid.Height = 10
@@ -41,8 +42,8 @@ Public Partial Class CropImageControl
         Dim NewLeft As Double
         Try
             NewLeft = CropGrid.Margin.Left + e.HorizontalChange
-            CropGrid.Margin = New Thickness(NewLeft, CropGrid.Margin.Top, 0, 0)
             CropGrid.Width -= e.HorizontalChange
+            CropGrid.Margin = New Thickness(NewLeft, CropGrid.Margin.Top, 0, 0)
             CropGrid.Height += e.VerticalChange
 
         Catch ex As Exception
@@ -62,8 +63,8 @@ Public Partial Class CropImageControl
         Dim NewTop As Double
         Try
             NewTop = CropGrid.Margin.Top + e.VerticalChange
-            CropGrid.Margin = New Thickness(CropGrid.Margin.Left, NewTop, 0, 0)
             CropGrid.Height -= e.VerticalChange
+            CropGrid.Margin = New Thickness(CropGrid.Margin.Left, NewTop, 0, 0)
         Catch ex As Exception
         End Try
     End Sub
@@ -72,8 +73,8 @@ Public Partial Class CropImageControl
         Dim NewLeft As Double
         Try
             NewLeft = CropGrid.Margin.Left + e.HorizontalChange
-            CropGrid.Margin = New Thickness(NewLeft, CropGrid.Margin.Top, 0, 0)
             CropGrid.Width -= e.HorizontalChange
+            CropGrid.Margin = New Thickness(NewLeft, CropGrid.Margin.Top, 0, 0)
         Catch ex As Exception
         End Try
     End Sub
@@ -147,10 +148,9 @@ Public Partial Class CropImageControl
         Else
             'if we are out of view, then reposition grid in the middle
             Try
-                ' Margin must be computed from the old size before Width and Height are
-                ' overwritten below. For example, an old width of 160 in a 300-wide control gives
-                ' a left of (160 - 240) / 2 = -40.
-                CropGrid.Margin = New Thickness((CropGrid.Width - (Me.Width * 0.8)) / 2, (CropGrid.Height - (Me.Height * 0.8)) / 2, 0, 0)
+                ' The margin is half the free space around the new size. For example, a 300-wide
+                ' control gives a width of 240 and a left of (300 - 240) / 2 = 30.
+                CropGrid.Margin = New Thickness((Me.Width - (Me.Width * 0.8)) / 2, (Me.Height - (Me.Height * 0.8)) / 2, 0, 0)
                 CropGrid.Width = Me.Width * 0.8
                 CropGrid.Height = Me.Height * 0.8
             Catch ex As Exception

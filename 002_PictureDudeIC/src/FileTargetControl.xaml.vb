@@ -12,7 +12,7 @@ Public Class FileTargetControl
 
     Public Sub ReloadLanguage()
         'localize
-        l_Title.Content = My.Resources.Globals.Fileformat
+        l_Title.Content = My.Resources.Globals.Menu_Target
         ' The sub-panel refreshes its own labels.
         PropTargetControl1.ReloadLanguage()
 

@@ -145,33 +145,39 @@ Partial Public Class FilesControl
             If openFolderDialog.ShowDialog() = True Then
 
                 Mouse.OverrideCursor = System.Windows.Input.Cursors.Wait
-                Dim myDir As IO.DirectoryInfo = New IO.DirectoryInfo(openFolderDialog.SelectedPath)
+                ' A folder that can't be listed, for example with access denied, is reported, adds
+                ' nothing and leaves TargetDir as it was; the cursor is reset either way.
+                Try
+                    Dim myDir As IO.DirectoryInfo = New IO.DirectoryInfo(openFolderDialog.SelectedPath)
 
-                If Settings.TargetDir = "" Then
-                    Settings.TargetDir = openFolderDialog.SelectedPath + My.Resources.Globals.Appendix_Converted
-                End If
+                    Dim folderContent As IO.FileInfo() = myDir.GetFiles
 
-                Dim folderContent As IO.FileInfo() = myDir.GetFiles
-
-                For Each oneFile As IO.FileInfo In folderContent
-                    ' Only extensions that Helper accepts are added. GetFiles reads the chosen
-                    ' folder itself, not its subfolders.
-                    If Helper.IsSupportedFileFormat(oneFile.Extension) Then
-                        'Add file
-                        Try
-                            Dim uc As New FilesItemControl
-                            uc.FilePath = oneFile.FullName
-                            AddHandler uc.RemoveMe, AddressOf RemoveItem
-                            Settings.TreeView_Files.Add(uc)
-                        Catch ex As Exception
-                        End Try
-
+                    If Settings.TargetDir = "" Then
+                        Settings.TargetDir = openFolderDialog.SelectedPath + My.Resources.Globals.Appendix_Converted
                     End If
-                Next
 
-                b_RemoveAll.Visibility = Windows.Visibility.Visible
+                    For Each oneFile As IO.FileInfo In folderContent
+                        ' Only extensions that Helper accepts are added. GetFiles reads the chosen
+                        ' folder itself, not its subfolders.
+                        If Helper.IsSupportedFileFormat(oneFile.Extension) Then
+                            'Add file
+                            Try
+                                Dim uc As New FilesItemControl
+                                uc.FilePath = oneFile.FullName
+                                AddHandler uc.RemoveMe, AddressOf RemoveItem
+                                Settings.TreeView_Files.Add(uc)
+                            Catch ex As Exception
+                            End Try
 
-                Mouse.OverrideCursor = Nothing
+                        End If
+                    Next
+
+                    b_RemoveAll.Visibility = Windows.Visibility.Visible
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message, "", MessageBoxButton.OK, MessageBoxImage.Warning)
+                Finally
+                    Mouse.OverrideCursor = Nothing
+                End Try
             End If
 
         End If

@@ -88,11 +88,12 @@ Public Class PropFileformatControl
         InitializeComponent()
 
         ' Must follow InitializeComponent. The controls and their Handles wiring only exist after
-        ' the XAML has been loaded.
+        ' the XAML has been loaded. The general colour modes come first, because selecting the
+        ' first format replaces them with the modes that BMP allows.
+        FillCombobox()
         FillFileformatCombobox()
         FillTIFFCompressionCombobox()
         FillEXRComporessionCombobox()
-        FillCombobox()
         SetQuality()
 
     End Sub

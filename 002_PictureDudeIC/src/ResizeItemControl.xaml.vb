@@ -730,10 +730,10 @@ Public Class ResizeItemControl
     End Sub
 
     Private Sub tb_Resolution_TextChanged(sender As System.Object, e As System.Windows.Controls.TextChangedEventArgs) Handles tb_Resolution.TextChanged
-        ' Empty or non-numeric text is replaced by 72, which raises this handler again with a
-        ' number. Decimal input is rounded by CInt, so "72.6" becomes 73. The same value is
-        ' written to pdConverter.Resolution.
-        If IsNumeric(tb_Resolution.Text) Then
+        ' Empty or non-numeric text, or a number too large for an Integer, is replaced by 72,
+        ' which raises this handler again with a number. Decimal input is rounded by CInt, so
+        ' "72.6" becomes 73. The same value is written to pdConverter.Resolution.
+        If IsNumeric(tb_Resolution.Text) AndAlso Math.Abs(CDbl(tb_Resolution.Text)) < Integer.MaxValue Then
             m_Resolution = CInt(tb_Resolution.Text)
             pdConverter.Resolution = CInt(tb_Resolution.Text)
         Else

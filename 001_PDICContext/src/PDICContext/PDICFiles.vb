@@ -73,7 +73,7 @@ Public Class PDICFiles
         ' Add main menuitem
         Dim PDParentItem As ShellMenuItem = e.Menu.AddItem("Picture Dude", "parentitem", "Picture Dude")
         PDParentItem.HasSubMenu = True
-        PDParentItem.SetBitmap(New Bitmap(My.Resources.FPG))
+        PDParentItem.SetBitmap(My.Resources.FPG)
         ' Add Open File in PD
         Dim OpenInPD As ShellMenuItem = PDParentItem.SubMenu.InsertItem(My.Resources.Language.OpenFileInPD, "OpenFile", My.Resources.Language.OpenFileInPD, 0)
         ' Add Convert File item to menu
