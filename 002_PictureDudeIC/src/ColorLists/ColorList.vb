@@ -8,11 +8,10 @@ Class ColorList
     Public Property theColorsList As List(Of Color)
 
     Public Sub New()
-        theColorsList = Nothing
         theColorsList = New List(Of Color)
 
         Dim theProps() As Reflection.PropertyInfo
-        Dim theType As Type = GetType(ColorProLib.Colors)
+        Dim theType As Type = GetType(Colors)
         theProps = theType.GetProperties
         For Each prop As Reflection.PropertyInfo In theProps
             ' Each property name must be a known color name; any other name throws and stops the
