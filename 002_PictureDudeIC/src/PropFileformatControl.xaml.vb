@@ -115,7 +115,7 @@ Public Class PropFileformatControl
 
         ' Setting SelectedIndex raises SelectionChanged. This runs cb_Fileformat_SelectionChanged,
         ' which sets control visibility and fills the colour mode list for BMP.
-        cb_Fileformat.SelectedIndex = 0
+        cb_Fileformat.SelectedIndex = Fileformats.BMP
 
     End Sub
 
@@ -132,8 +132,7 @@ Public Class PropFileformatControl
             cb_CompressionTIFF.Items.Add(cbitem)
         Next
 
-        ' Index 1 is Auto, matching TIFFComporessionModes.Auto.
-        cb_CompressionTIFF.SelectedIndex = 1
+        cb_CompressionTIFF.SelectedIndex = TIFFComporessionModes.Auto
 
     End Sub
 

@@ -356,7 +356,7 @@ Public Class ResizeItemControl
 
             Select Case cb_Width.SelectedIndex
 
-                Case 0 'Percent
+                Case MeassureUnits.Percent
                     ' Switching to Percent drops the current values. Both boxes restart at 100,
                     ' even if the unit was already Percent.
                     tb_Width.Text = 100
@@ -364,7 +364,7 @@ Public Class ResizeItemControl
                     m_MeassureUnits = MeassureUnits.Percent
                     m_MeassureUnitMode = MeassureUnitModes.ProcentualMode
 
-                Case 1 ' Pixels
+                Case MeassureUnits.Pixel
                     ' m_MeassureUnits still holds the previous unit here and picks the conversion
                     ' source. Assign the new unit only after both text boxes are converted.
                     ' Otherwise the same-unit case matches and the values stay unconverted.
@@ -397,7 +397,7 @@ Public Class ResizeItemControl
                     m_MeassureUnits = MeassureUnits.Pixel
                     m_MeassureUnitMode = MeassureUnitModes.Pixelmode
 
-                Case 2 ' Inch
+                Case MeassureUnits.Inch
                     Select Case m_MeassureUnits
                         Case MeassureUnits.Percent ' percent
                             tb_Width.Text = 100
@@ -424,7 +424,7 @@ Public Class ResizeItemControl
                     ' the absolute units apart.
                     m_MeassureUnitMode = MeassureUnitModes.Pixelmode
 
-                Case 3 ' Point
+                Case MeassureUnits.Point
                     Select Case m_MeassureUnits
                         Case MeassureUnits.Percent ' percent
                             tb_Width.Text = 100
@@ -448,7 +448,7 @@ Public Class ResizeItemControl
                     m_MeassureUnits = MeassureUnits.Point
                     m_MeassureUnitMode = MeassureUnitModes.Pixelmode
 
-                Case 4 ' CM
+                Case MeassureUnits.cm
                     Select Case m_MeassureUnits
                         Case MeassureUnits.Percent ' percent
                             tb_Width.Text = 100
@@ -473,7 +473,7 @@ Public Class ResizeItemControl
                     m_MeassureUnits = MeassureUnits.cm
                     m_MeassureUnitMode = MeassureUnitModes.Pixelmode
 
-                Case 5 ' mM
+                Case MeassureUnits.mm
                     Select Case m_MeassureUnits
                         Case MeassureUnits.Percent ' percent
                             tb_Width.Text = 100
@@ -503,7 +503,7 @@ Public Class ResizeItemControl
                 ' Ratio only hides the width box and sets the mode. m_MeassureUnits keeps the last
                 ' real unit, so leaving Ratio converts from that unit, and GetWidthPixel keeps
                 ' using it.
-                Case 6 ' Ration
+                Case MeassureUnits.Ratio
 
                     tb_Width.Visibility = Visibility.Hidden
                     m_MeassureUnitMode = MeassureUnitModes.Ratiomode
@@ -523,7 +523,7 @@ Public Class ResizeItemControl
         ' That raises cb_Height_SelectionChanged. It finds m_MeassureUnits already set to the new
         ' unit, so it converts nothing. Its own check then sees equal indexes and stops, so the
         ' two handlers don't loop. Ratio (6) is never mirrored.
-        If Not cb_Width.SelectedIndex = 6 And Not cb_Height.SelectedIndex = cb_Width.SelectedIndex Then
+        If Not cb_Width.SelectedIndex = MeassureUnits.Ratio And Not cb_Height.SelectedIndex = cb_Width.SelectedIndex Then
             cb_Height.SelectedIndex = cb_Width.SelectedIndex
         End If
 
@@ -542,13 +542,13 @@ Public Class ResizeItemControl
         
             Select Case cb_Height.SelectedIndex
 
-                Case 0 ' Percent
+                Case MeassureUnits.Percent
                     tb_Width.Text = 100
                     tb_Height.Text = 100
                     m_MeassureUnits = MeassureUnits.Percent
                     m_MeassureUnitMode = MeassureUnitModes.ProcentualMode
 
-                Case 1 ' pixels
+                Case MeassureUnits.Pixel
                     Select Case m_MeassureUnits
 
                         Case MeassureUnits.Percent ' percent
@@ -574,7 +574,7 @@ Public Class ResizeItemControl
                     m_MeassureUnits = MeassureUnits.Pixel
                     m_MeassureUnitMode = MeassureUnitModes.Pixelmode
 
-                Case 2 ' Inch
+                Case MeassureUnits.Inch
                     Select Case m_MeassureUnits
                         Case MeassureUnits.Percent ' percent
                             tb_Width.Text = 100
@@ -598,7 +598,7 @@ Public Class ResizeItemControl
                     m_MeassureUnits = MeassureUnits.Inch
                     m_MeassureUnitMode = MeassureUnitModes.Pixelmode
 
-                Case 3 ' Point
+                Case MeassureUnits.Point
                     Select Case m_MeassureUnits
                         Case MeassureUnits.Percent ' percent
                             tb_Width.Text = 100
@@ -622,7 +622,7 @@ Public Class ResizeItemControl
                     m_MeassureUnits = MeassureUnits.Point
                     m_MeassureUnitMode = MeassureUnitModes.Pixelmode
 
-                Case 4 ' CM
+                Case MeassureUnits.cm
                     Select Case m_MeassureUnits
                         Case MeassureUnits.Percent ' percent
                             tb_Width.Text = 100
@@ -646,7 +646,7 @@ Public Class ResizeItemControl
                     m_MeassureUnits = MeassureUnits.cm
                     m_MeassureUnitMode = MeassureUnitModes.Pixelmode
 
-                Case 5 ' mM
+                Case MeassureUnits.mm
                     Select Case m_MeassureUnits
                         Case MeassureUnits.Percent ' percent
                             tb_Width.Text = 100
@@ -671,7 +671,7 @@ Public Class ResizeItemControl
                     m_MeassureUnitMode = MeassureUnitModes.Pixelmode
 
                 ' As for width, m_MeassureUnits keeps the last real unit while Ratio is shown.
-                Case 6 ' Ratio
+                Case MeassureUnits.Ratio
 
                     tb_Height.Visibility = Visibility.Hidden
                     m_MeassureUnitMode = MeassureUnitModes.Ratiomode
@@ -683,7 +683,7 @@ Public Class ResizeItemControl
         End Try
 
         ' Same mirroring in the other direction, and it ends the same way.
-        If Not cb_Height.SelectedIndex = 6 And Not cb_Height.SelectedIndex = cb_Width.SelectedIndex Then
+        If Not cb_Height.SelectedIndex = MeassureUnits.Ratio And Not cb_Height.SelectedIndex = cb_Width.SelectedIndex Then
             cb_Width.SelectedIndex = cb_Height.SelectedIndex
         End If
 
