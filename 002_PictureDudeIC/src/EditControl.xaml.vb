@@ -78,8 +78,7 @@ Partial Public Class EditControl
             ' SingleOrDefault relies on there being at most one BrightnessItem, which the check
             ' above keeps true.
             Dim searchitem = (From item As Control In ContentStack.Children Where item.Name = "BrightnessItem").SingleOrDefault
-            Dim index As Int32 = ContentStack.Children.IndexOf(searchitem)
-            Dim bright As BrightnessItemControl = DirectCast(ContentStack.Children(index), BrightnessItemControl)
+            Dim bright As BrightnessItemControl = DirectCast(searchitem, BrightnessItemControl)
             bright.Brightness = brightness
             bright.Contrast = contrast
             bright.Saturnation = satrunation
@@ -155,7 +154,7 @@ Partial Public Class EditControl
         C.l_WatermarkTextValue.Content = Watermarktext
         C.l_TextpositionValue.Content = Watermarkposition.ToString
         C.l_FontstyleValue.Content = Fontfamily
-        C.l_FontsizeValue.Content = Fontsize.ToString + ""
+        C.l_FontsizeValue.Content = Fontsize.ToString
         C.l_FontcolorValue.Content = myColor.ToString
         AddHandler C.RemoveMe, AddressOf RemoveItem
         AddHandler C.PushMeDown, AddressOf PushItemDown

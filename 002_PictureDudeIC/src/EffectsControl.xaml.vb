@@ -197,8 +197,7 @@ Partial Public Class EffectsControl
             ' 135 is the open height. The closed height of 50 matches the XAML Height and the
             ' header label's height.
             myDoubleAnimationHeight.To = 135
-            Dim d As Duration = New Duration(TimeSpan.FromSeconds(0.5))
-            myDoubleAnimationHeight.Duration = d
+            myDoubleAnimationHeight.Duration = New Duration(TimeSpan.FromSeconds(0.5))
             Dim myStoryboard As New Storyboard
             myStoryboard.Children.Add(myDoubleAnimationHeight)
             Storyboard.SetTargetProperty(myDoubleAnimationHeight, New PropertyPath(System.Windows.FrameworkElement.HeightProperty))
@@ -222,8 +221,7 @@ Partial Public Class EffectsControl
             Dim myDoubleAnimationHeight As New DoubleAnimation
             myDoubleAnimationHeight.From = Me.Height
             myDoubleAnimationHeight.To = 50
-            Dim d As Duration = New Duration(TimeSpan.FromSeconds(0.5))
-            myDoubleAnimationHeight.Duration = d
+            myDoubleAnimationHeight.Duration = New Duration(TimeSpan.FromSeconds(0.5))
             Dim myStoryboard As New Storyboard
             myStoryboard.Children.Add(myDoubleAnimationHeight)
             Storyboard.SetTargetProperty(myDoubleAnimationHeight, New PropertyPath(System.Windows.FrameworkElement.HeightProperty))

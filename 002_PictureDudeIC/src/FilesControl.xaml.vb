@@ -27,8 +27,6 @@ Partial Public Class FilesControl
             dlg.Multiselect = True
 
             If dlg.ShowDialog() = True Then
-                Dim cnt As Integer = 1
-
                 ' The wait cursor is set after the dialog closes, so it covers only the adding
                 ' loop. Setting it back to Nothing restores normal cursors.
                 Mouse.OverrideCursor = System.Windows.Input.Cursors.Wait
@@ -57,7 +55,6 @@ Partial Public Class FilesControl
                         AddHandler uc.RemoveMe, AddressOf RemoveItem
 
                         Settings.TreeView_Files.Add(uc)
-                        cnt += 1
                     Catch ex As Exception
                     End Try
 
@@ -114,7 +111,6 @@ Partial Public Class FilesControl
     End Sub
 
     Private Sub AddItems(ByVal Files As String())
-        Dim cnt As Integer = 1
         Parallel.ForEach(Files,
                             Sub(Myitem)
                             End Sub)

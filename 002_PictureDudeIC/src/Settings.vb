@@ -73,9 +73,7 @@ Public Class ProfileHelper
 
                     ' An empty list gives no effects. For example, "2,5" adds two entries, each
                     ' converted to Enums.fxType as it is added.
-                    Dim CountCSWordsRes As Integer = CountCSWords(Item.Attribute("effectslist").Value)
-
-                    For i As Integer = 1 To CountCSWordsRes
+                    For i As Integer = 1 To CountCSWords(Item.Attribute("effectslist").Value)
                         EffectsList.Add(GetCSWord(Item.Attribute("effectslist").Value, i))
                     Next
 
@@ -87,15 +85,14 @@ Public Class ProfileHelper
                     ' reading watermark
                 Case "watermark"
 
-                    ' The stored number is cast directly to WatermarkPlace.
-                    Dim myWatermark_TextPosition As WatermarkPlace = CInt(Item.Attribute("place").Value)
                     Dim Stack As EditStackModel = New EditStackModel
                     Stack.EditMode = EditStackModel.EditModes.Watermark
                     Stack.Watermark_Font_Color = System.Drawing.Color.FromArgb(CInt(Item.Attribute("A").Value), CInt(Item.Attribute("R").Value), CInt(Item.Attribute("G").Value), CInt(Item.Attribute("B").Value))
                     Stack.Watermark_Font_Size = CInt(Item.Attribute("size").Value)
                     Stack.Watermark_Font_Style = Item.Attribute("font").Value
                     Stack.Watermark_Text = Item.Attribute("text").Value
-                    Stack.Watermark_TextPosition = myWatermark_TextPosition
+                    ' The stored number is cast directly to WatermarkPlace.
+                    Stack.Watermark_TextPosition = CInt(Item.Attribute("place").Value)
                     Settings.EditStack.Add(Stack)
 
 
@@ -228,7 +225,7 @@ Public Class Settings
             ' Until a value is set, or after Nothing is assigned, the getter returns a one-element
             ' array holding "1".
             If _rest_args Is Nothing Then
-                _rest_args = New String() {CStr(1)}
+                _rest_args = New String() {"1"}
             End If
             Return _rest_args
         End Get

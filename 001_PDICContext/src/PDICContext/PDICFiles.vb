@@ -41,7 +41,6 @@ Public Class PDICFiles
         If FileExtension = ".koa" Then Return True
         If FileExtension = ".lbm" Then Return True
         If FileExtension = ".mng" Then Return True
-        If FileExtension = ".lbm" Then Return True
         If FileExtension = ".pbm" Then Return True
         If FileExtension = ".pcd" Then Return True
         If FileExtension = ".pct" Then Return True
@@ -112,7 +111,7 @@ Public Class PDICFiles
         For Each sFiles As String In TargetFiles
             ' Spaces inside a path become "%%" so paths stay separated by single spaces, for
             ' example "C:\My Pics\a.jpg" becomes "C:\My%%Pics\a.jpg ".
-            sTargetFiles = sTargetFiles & (Replace(sFiles.ToString, " ", "%%")) & " "
+            sTargetFiles = sTargetFiles & Replace(sFiles, " ", "%%") & " "
         Next
         ' These verbs must match the ones given to the items in OnGetMenuItems.
         Select Case e.MenuItem.Verb
@@ -121,7 +120,7 @@ Public Class PDICFiles
                 Return True
             Case "ConvertFile"
                 ' Arguments are "/CFWP <template ID> <files>".
-                Process.Start(Helper.GetInstallDir() & "PictureDudeIC.exe", "/CFWP " & e.MenuItem.HelpString.ToString & " " & sTargetFiles)
+                Process.Start(Helper.GetInstallDir() & "PictureDudeIC.exe", "/CFWP " & e.MenuItem.HelpString & " " & sTargetFiles)
                 Return True
             Case Else
                 ' Returning False reports that this handler did not handle the item.

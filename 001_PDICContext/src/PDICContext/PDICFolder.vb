@@ -61,7 +61,7 @@ Public Class PDICFolder
         ' Combine target files into a string separated by spaces
         For Each sFiles As String In TargetFiles
             ' Spaces inside the path become "%%", the same encoding that PDICFiles uses.
-            sTargetFiles = sTargetFiles & (Replace(sFiles.ToString, " ", "%%")) & " "
+            sTargetFiles = sTargetFiles & Replace(sFiles, " ", "%%") & " "
         Next
         Select Case e.MenuItem.Verb
             Case "OpenFolder"
@@ -69,7 +69,7 @@ Public Class PDICFolder
                 Return True
             Case "ConvertFolder"
                 ' Arguments are "/CDWP <template ID> <folder>".
-                Process.Start(Helper.GetInstallDir() & "PictureDudeIC.exe", "/CDWP " & e.MenuItem.HelpString.ToString & " " & sTargetFiles)
+                Process.Start(Helper.GetInstallDir() & "PictureDudeIC.exe", "/CDWP " & e.MenuItem.HelpString & " " & sTargetFiles)
                 Return True
             Case Else
                 ' Any other verb opens the folder and still reports the item as handled.
