@@ -25,12 +25,12 @@ Public Class BrightnessItemControl
         End Set
     End Property
 
-    Public Property Saturnation As Integer
+    Public Property Saturation As Integer
         Get
-            Return l_SaturnationValue.Content
+            Return l_SaturationValue.Content
         End Get
         Set(value As Integer)
-            l_SaturnationValue.Content = value
+            l_SaturationValue.Content = value
         End Set
     End Property
 
@@ -62,7 +62,7 @@ Public Class BrightnessItemControl
         l_Title.Content = My.Resources.Globals.ButtonExposure
         l_Brightness.Content = My.Resources.EditSaturnationWindow.Brightness & ":"
         l_Contrast.Content = My.Resources.EditSaturnationWindow.Contrast & ":"
-        l_Saturnation.Content = My.Resources.EditSaturnationWindow.Saturnation & ":"
+        l_Saturation.Content = My.Resources.EditSaturnationWindow.Saturnation & ":"
         l_Gamma.Content = My.Resources.EditSaturnationWindow.Gamma & ":"
     End Sub
 End Class

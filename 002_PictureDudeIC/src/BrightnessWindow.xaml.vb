@@ -18,7 +18,7 @@ Public Class BrightnessWindow
     End Sub
 
     Private Sub b_Ok_Click(sender As Object, e As RoutedEventArgs) Handles b_Ok.Click
-        RaiseEvent SetBCSG(CInt(s_Brightness.Value), CInt(s_Contrast.Value), CInt(s_Saturnation.Value), CInt(s_Gamma.Value))
+        RaiseEvent SetBCSG(CInt(s_Brightness.Value), CInt(s_Contrast.Value), CInt(s_Saturation.Value), CInt(s_Gamma.Value))
         Close()
     End Sub
 
@@ -31,7 +31,7 @@ Public Class BrightnessWindow
         Title = My.Resources.EditSaturnationWindow.Title
         l_Brightness.Content = My.Resources.EditSaturnationWindow.Brightness & ":"
         l_Contrast.Content = My.Resources.EditSaturnationWindow.Contrast & ":"
-        l_Saturnation.Content = My.Resources.EditSaturnationWindow.Saturnation & ":"
+        l_Saturation.Content = My.Resources.EditSaturnationWindow.Saturnation & ":"
         l_Gamma.Content = My.Resources.EditSaturnationWindow.Gamma & ":"
         b_Ok.Content = My.Resources.Globals.OkeyButton
         b_Cancel.Content = My.Resources.Globals.CancelButton

@@ -8,7 +8,7 @@ Imports System.Runtime.InteropServices
 ''' </summary>
 Partial Public Class EditControl
 
-    Public Event SetBussy()
+    Public Event SetBusy()
     Public Event SetReady()
 
     Private Sub b_Resize_Click(ByVal sender As Object, ByVal e As System.Windows.RoutedEventArgs) Handles b_Resize.Click
@@ -44,13 +44,13 @@ Partial Public Class EditControl
     Private Sub b_Brightness_Click(ByVal sender As Object, ByVal e As System.Windows.RoutedEventArgs) Handles b_Brightness.Click
         ' The dialog previews the first selected image, so at least one image must be selected
         ' before the dialog opens.
-        If Settings.TreeView_Files.Count = 0 Then
+        If Settings.ListOfFiles.Count = 0 Then
             MessageBox.Show(My.Resources.Globals.NoFilesSelected, "", MessageBoxButton.OK, MessageBoxImage.Warning)
             Exit Sub
         End If
         ' The busy state is cleared only by the dialog's Unloaded handler, which raises SetReady.
-        RaiseEvent SetBussy()
-        Dim BW As New BrightnessWindow(Settings.TreeView_Files(0).FilePath)
+        RaiseEvent SetBusy()
+        Dim BW As New BrightnessWindow(Settings.ListOfFiles(0).FilePath)
         AddHandler BW.SetBCSG, AddressOf SetBCSG
         AddHandler BW.Unloaded, AddressOf Me.DoSetReady
         BW.ShowDialog()
@@ -60,7 +60,7 @@ Partial Public Class EditControl
     ''' If an exposure step is already listed, its values are updated where it sits in the list.
     ''' Otherwise a new step is added at the end.
     ''' </summary>
-    Private Sub SetBCSG(ByVal brightness As Integer, ByVal contrast As Integer, ByVal satrunation As Integer, ByVal gamma As Integer)
+    Private Sub SetBCSG(ByVal brightness As Integer, ByVal contrast As Integer, ByVal saturation As Integer, ByVal gamma As Integer)
         Dim cnt As Int32 = (From item As Control In ContentStack.Children Where item.Name = "BrightnessItem").Count
         If cnt = 0 Then
             Dim BrightnessItem As New BrightnessItemControl
@@ -68,7 +68,7 @@ Partial Public Class EditControl
             BrightnessItem.Tag = My.Resources.Globals.ButtonExposure
             BrightnessItem.Brightness = brightness
             BrightnessItem.Contrast = contrast
-            BrightnessItem.Saturnation = satrunation
+            BrightnessItem.Saturation = saturation
             BrightnessItem.Gamma = gamma
             AddHandler BrightnessItem.RemoveMe, AddressOf RemoveItem
             AddHandler BrightnessItem.PushMeDown, AddressOf PushItemDown
@@ -81,7 +81,7 @@ Partial Public Class EditControl
             Dim bright As BrightnessItemControl = DirectCast(searchitem, BrightnessItemControl)
             bright.Brightness = brightness
             bright.Contrast = contrast
-            bright.Saturnation = satrunation
+            bright.Saturation = saturation
             bright.Gamma = gamma
         End If
     End Sub
@@ -104,12 +104,12 @@ Partial Public Class EditControl
     End Sub
 
     Private Sub b_Effects_Click(ByVal sender As Object, ByVal e As System.Windows.RoutedEventArgs) Handles b_Effects.Click
-        If Settings.TreeView_Files.Count = 0 Then
+        If Settings.ListOfFiles.Count = 0 Then
             MessageBox.Show(My.Resources.Globals.NoFilesSelected, "", MessageBoxButton.OK, MessageBoxImage.Warning)
             Exit Sub
         End If
-        RaiseEvent SetBussy()
-        Dim F As New EffectsWindow(Settings.TreeView_Files(0).FilePath)
+        RaiseEvent SetBusy()
+        Dim F As New EffectsWindow(Settings.ListOfFiles(0).FilePath)
         AddHandler F.SetFxList, AddressOf SetEffects
         AddHandler F.Unloaded, AddressOf Me.DoSetReady
         F.ShowDialog()
@@ -131,12 +131,12 @@ Partial Public Class EditControl
 
 
     Private Sub b_Watermark_Click(ByVal sender As Object, ByVal e As System.Windows.RoutedEventArgs) Handles b_Watermark.Click
-        If Settings.TreeView_Files.Count = 0 Then
+        If Settings.ListOfFiles.Count = 0 Then
             MessageBox.Show(My.Resources.Globals.NoFilesSelected, "", MessageBoxButton.OK, MessageBoxImage.Warning)
             Exit Sub
         End If
-        RaiseEvent SetBussy()
-        Dim F As New WatermarkWindow(Settings.TreeView_Files(0).FilePath, False)
+        RaiseEvent SetBusy()
+        Dim F As New WatermarkWindow(Settings.ListOfFiles(0).FilePath, False)
         AddHandler F.SetWatermark, AddressOf SetWatermark
         AddHandler F.Unloaded, AddressOf Me.DoSetReady
         F.ShowDialog()

@@ -24,7 +24,7 @@ Public Class EditStackModel
     Public Property RotateAngle As Integer
     Public Property RotateColor As System.Drawing.Color
 
-    Public Property Brightnes As Integer
+    Public Property Brightness As Integer
     Public Property Contrast As Integer
     Public Property Saturation As Integer
     Public Property Gamma As Integer

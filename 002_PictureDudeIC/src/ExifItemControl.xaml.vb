@@ -18,7 +18,7 @@ Public Class ExifItemControl
         Me.ExifGroup = exifgroup
         ImageTag = property_tag
         Me.ItemCount = ITEMCOUNT
-        Lengt = Length
+        Me.Length = Length
 
     End Sub
 
@@ -26,7 +26,7 @@ Public Class ExifItemControl
     Public Property ExifGroup As String
     Public Property ImageTag As String
     Public Property ItemCount As Integer
-    Public Property Lengt As Long
+    Public Property Length As Long
 
     Private Sub b_Remove_Click(sender As Object, e As RoutedEventArgs) Handles b_Remove.Click
         RaiseEvent RemoveMe(Me)
@@ -66,8 +66,8 @@ Public Class ExifItemControl
         'do not load Exif data from file but display only values
 
         l_ExifgroupValue.Content = ExifGroup
-        ' Lengt and ItemCount are numeric and appear as their default string form.
-        l_Lengthvalue.Content = Lengt
+        ' Length and ItemCount are numeric and appear as their default string form.
+        l_Lengthvalue.Content = Length
         l_ItemCountvalue.Content = ItemCount
         l_ImageTagvalue.Content = ImageTag
         l_Taggroupvalue.Content = TagGroup

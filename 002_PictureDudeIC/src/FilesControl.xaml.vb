@@ -54,7 +54,7 @@ Partial Public Class FilesControl
                         ' the sender to FilesItemControl.
                         AddHandler uc.RemoveMe, AddressOf RemoveItem
 
-                        Settings.TreeView_Files.Add(uc)
+                        Settings.ListOfFiles.Add(uc)
                     Catch ex As Exception
                     End Try
 
@@ -81,7 +81,7 @@ Partial Public Class FilesControl
                 Dim uc As New FilesItemControl
                 uc.FilePath = oneFile
                 AddHandler uc.RemoveMe, AddressOf RemoveItem
-                Settings.TreeView_Files.Add(uc)
+                Settings.ListOfFiles.Add(uc)
             Catch ex As Exception
 
             End Try
@@ -102,7 +102,7 @@ Partial Public Class FilesControl
                 Dim uc As New FilesItemControl
                 uc.FilePath = oneFile.FullName
                 AddHandler uc.RemoveMe, AddressOf RemoveItem
-                Settings.TreeView_Files.Add(uc)
+                Settings.ListOfFiles.Add(uc)
             Catch ex As Exception
 
             End Try
@@ -117,13 +117,13 @@ Partial Public Class FilesControl
 
     End Sub
 
-    Private Sub AddToGloabalList(ByVal newItem As String)
+    Private Sub AddToGlobalList(ByVal newItem As String)
     End Sub
 
     Sub RemoveItem(ByVal sender As Object)
         ' Remove All is collapsed once the last item is gone, as b_RemoveAll_Click does.
-        Settings.TreeView_Files.Remove(CType(sender, FilesItemControl))
-        If Settings.TreeView_Files.Count = 0 Then
+        Settings.ListOfFiles.Remove(CType(sender, FilesItemControl))
+        If Settings.ListOfFiles.Count = 0 Then
             b_RemoveAll.Visibility = Windows.Visibility.Collapsed
         End If
 
@@ -161,7 +161,7 @@ Partial Public Class FilesControl
                                 Dim uc As New FilesItemControl
                                 uc.FilePath = oneFile.FullName
                                 AddHandler uc.RemoveMe, AddressOf RemoveItem
-                                Settings.TreeView_Files.Add(uc)
+                                Settings.ListOfFiles.Add(uc)
                             Catch ex As Exception
                             End Try
 
@@ -184,7 +184,7 @@ Partial Public Class FilesControl
 #Region "Handler for Remove All"
 
     Private Sub b_RemoveAll_Click(sender As Object, e As RoutedEventArgs) Handles b_RemoveAll.Click
-        Settings.TreeView_Files.Clear()
+        Settings.ListOfFiles.Clear()
         b_RemoveAll.Visibility = Windows.Visibility.Collapsed
     End Sub
 

@@ -6,7 +6,7 @@ Imports System.Windows.Input
 ''' </summary>
 Class MainWindow
 
-    Private Sub EditControl1_SetBussy() Handles EditControl1.SetBussy
+    Private Sub EditControl1_SetBusy() Handles EditControl1.SetBusy
         Mouse.OverrideCursor = Cursors.Wait
     End Sub
 

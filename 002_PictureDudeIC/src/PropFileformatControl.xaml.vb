@@ -63,14 +63,14 @@ Public Class PropFileformatControl
     ''' Same order as the TIFF compression list, so a list index equals the member's value. Index 1
     ''' is Auto.
     ''' </summary>
-    Enum TIFFComporessionModes
+    Enum TIFFCompressionModes
         Adobeflat
         Auto
         CCITT3
         CCITT4
         Deflate
         JPEG
-        LWZ
+        LZW
         [Next]
         None
         OJPEG
@@ -93,7 +93,7 @@ Public Class PropFileformatControl
         FillCombobox()
         FillFileformatCombobox()
         FillTIFFCompressionCombobox()
-        FillEXRComporessionCombobox()
+        FillEXRCompressionCombobox()
         SetQuality()
 
     End Sub
@@ -132,12 +132,12 @@ Public Class PropFileformatControl
             cb_CompressionTIFF.Items.Add(cbitem)
         Next
 
-        cb_CompressionTIFF.SelectedIndex = TIFFComporessionModes.Auto
+        cb_CompressionTIFF.SelectedIndex = TIFFCompressionModes.Auto
 
     End Sub
 
 
-    Private Sub FillEXRComporessionCombobox()
+    Private Sub FillEXRCompressionCombobox()
 
         Dim ComboboxArray() As String = {"None", "RLE", "ZIPS", "ZIP", "PIZ", "PXR24", "PIZ", "B44 or B44A"}
 

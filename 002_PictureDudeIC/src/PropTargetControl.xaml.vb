@@ -6,7 +6,7 @@ Public Class PropTargetControl
 
     Public Sub New()
         InitializeComponent()
-        AddHandler Settings.TreeView_Files.CollectionChanged, Sub() tb_TargetDir.Text = Settings.TargetDir
+        AddHandler Settings.ListOfFiles.CollectionChanged, Sub() tb_TargetDir.Text = Settings.TargetDir
     End Sub
 
     Private Sub b_Select_Click(sender As Object, e As RoutedEventArgs) Handles b_Select.Click

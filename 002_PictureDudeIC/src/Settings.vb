@@ -60,7 +60,7 @@ Public Class ProfileHelper
 
                     Dim Stack As EditStackModel = New EditStackModel()
                     Stack.EditMode = EditStackModel.EditModes.Brightness
-                    Stack.Brightnes = CInt(Item.Attribute("brightness").Value)
+                    Stack.Brightness = CInt(Item.Attribute("brightness").Value)
                     Stack.Contrast = CInt(Item.Attribute("contrast").Value)
                     Stack.Gamma = CInt(Item.Attribute("gamma").Value)
                     Stack.Saturation = CInt(Item.Attribute("saturation").Value)
@@ -194,7 +194,7 @@ End Class
 Public Class Settings
 
     ' main application settings
-    Friend Shared TreeView_Files As ObjectModel.ObservableCollection(Of FilesItemControl) = New ObjectModel.ObservableCollection(Of FilesItemControl)
+    Friend Shared ListOfFiles As ObjectModel.ObservableCollection(Of FilesItemControl) = New ObjectModel.ObservableCollection(Of FilesItemControl)
 
     ' editing stack
     Friend Shared EditStack As ObjectModel.ObservableCollection(Of EditStackModel) = New ObjectModel.ObservableCollection(Of EditStackModel)

@@ -8,7 +8,7 @@ Public Enum TiffCompression
     CCITT4
     Deflate
     JPEG
-    LWZ
+    LZW
     [Next]
     None
     OJPEG

@@ -76,8 +76,8 @@ Public Class PDICFiles
         ' Add Open File in PD
         Dim OpenInPD As ShellMenuItem = PDParentItem.SubMenu.InsertItem(My.Resources.Language.OpenFileInPD, "OpenFile", My.Resources.Language.OpenFileInPD, 0)
         ' Add Convert File item to menu
-        Dim ConvertFolder As ShellMenuItem = PDParentItem.SubMenu.InsertItem(My.Resources.Language.ConvertFile, "ConvertFolder", My.Resources.Language.ConvertFile, 1)
-        ConvertFolder.HasSubMenu = True
+        Dim ConvertFile As ShellMenuItem = PDParentItem.SubMenu.InsertItem(My.Resources.Language.ConvertFile, "ConvertFolder", My.Resources.Language.ConvertFile, 1)
+        ConvertFile.HasSubMenu = True
         Try
             'Initiate Document XML starting
             Dim doc As New XmlDocument
@@ -92,11 +92,11 @@ Public Class PDICFiles
             For Each node In nodes
                 ' The template ID travels in the help string, which OnExecuteMenuItem passes to
                 ' the converter.
-                ConvertFolder.SubMenu.InsertItem(node.Attributes(My.Resources.Language.NameNode).Value, "ConvertFile", node.Attributes("ID").Value, icount)
+                ConvertFile.SubMenu.InsertItem(node.Attributes(My.Resources.Language.NameNode).Value, "ConvertFile", node.Attributes("ID").Value, icount)
                 icount += 1
             Next
         Catch ex As Exception
-            Dim tConvertTemplate As ShellMenuItem = ConvertFolder.SubMenu.InsertItem(My.Resources.Language.NoProfileFound, 0)
+            Dim tConvertTemplate As ShellMenuItem = ConvertFile.SubMenu.InsertItem(My.Resources.Language.NoProfileFound, 0)
             tConvertTemplate.Enabled = False
         End Try
         ' Add a separate line as separator
