@@ -7,13 +7,13 @@ Public Class Helper
     ''' </summary>
     Friend Shared Function GetInstallDir() As String
         Try
-            Dim oKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\\SampleVendor\\Picture Dude Image Converter", False)
+            Dim oKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\SampleVendor\Picture Dude Image Converter", False)
             Dim sInstallDir As String
             If Not oKey Is Nothing Then
                 sInstallDir = oKey.GetValue("APPDir")
             Else
                 ' Fallback to the Wow6432Node key.
-                oKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\\Wow6432Node\\SampleVendor\\Picture Dude Image Converter", False)
+                oKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Wow6432Node\SampleVendor\Picture Dude Image Converter", False)
                 sInstallDir = oKey.GetValue("APPDir")
             End If
             oKey.Close()

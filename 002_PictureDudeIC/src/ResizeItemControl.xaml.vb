@@ -9,17 +9,17 @@ Public Class ResizeItemControl
     ''' <summary>
     ''' Event that is raised if a Up button is clicked.
     ''' </summary>
-    Public Shadows Event PushMeUp(sender As Object)
+    Public Event PushMeUp(sender As Object)
 
     ''' <summary>
     ''' Event that is raised if a Down button is clicked.
     ''' </summary>
-    Public Shadows Event PushMeDown(sender As Object)
+    Public Event PushMeDown(sender As Object)
 
     ''' <summary>
     ''' Event that is raised if a Remove button is clicked.
     ''' </summary>
-    Public Shadows Event RemoveMe(sender As Object)
+    Public Event RemoveMe(sender As Object)
 
     ''' <summary>
     ''' Enumeration that list the different MeassureUnits
